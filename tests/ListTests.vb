@@ -1,0 +1,68 @@
+Public Class ListTests
+    Inherits Ui
+
+    <Fact>
+    Public Sub DropListsFilesAndFoldersOnceAndRereadsAll()
+        Dim F = Shown()
+        Dim A = MakeFile("a.txt", 5)
+        Dim D = MakeDir("d")
+        Assert.Equal(DragDropEffects.None, Drag(F, DataFormats.Text, "x").Effect)
+        Drop(F, A, D)
+        Assert.Equal({A, D}, Rows(F))
+        Assert.Equal("2 件", F.TextBox件数.Text)
+        Dim Table = F.DataSet1.DataTable1
+        Assert.Equal(5L, Table.Rows(0)("Size"))
+        Assert.Equal(File.GetLastWriteTime(A), Table.Rows(0)("DateTime"))
+        Assert.True(IsDBNull(Table.Rows(1)("Size")))
+
+        File.WriteAllBytes(A, New Byte(6) {})
+        Drop(F, D, A, A)
+        Assert.Equal({A, D}, Rows(F))
+        Assert.Equal(7L, Table.Rows(0)("Size"))
+        Assert.Empty(Dialogs)
+    End Sub
+End Class
+
+Public Class FolderTests
+    Inherits Ui
+
+    <Fact>
+    Public Sub FolderExpansionListsContentsAfterTheFolderDepthFirstWithoutHidden()
+        Dim D = MakeDir("d")
+        Dim S = MakeDir("d/s")
+        Dim C = MakeFile("d/s/c.txt")
+        Dim B = MakeFile("d/b.txt")
+        MakeFile("d/.hidden")
+        MakeFile("d/.hdir/e.txt")
+        MakeFile("d/s/.h")
+        Dim F = Shown()
+        Drop(F, D)
+        Assert.False(F.CheckBoxサブフォルダ展開.Visible)
+
+        F.CheckBoxフォルダ展開.Checked = True
+        Assert.Equal({D, S, B}, Rows(F))
+        Assert.True(F.CheckBoxサブフォルダ展開.Visible)
+        F.CheckBoxサブフォルダ展開.Checked = True
+        Assert.Equal({D, S, C, B}, Rows(F))
+        Assert.Equal("4 件", F.TextBox件数.Text)
+
+        F.CheckBoxフォルダ展開.Checked = False
+        Assert.False(F.CheckBoxサブフォルダ展開.Checked)
+        Assert.False(F.CheckBoxサブフォルダ展開.Visible)
+        Assert.Equal({D}, Rows(F))
+    End Sub
+
+    <Fact>
+    Public Sub UntickingShowFoldersHidesFolderRows()
+        Dim A = MakeFile("a.txt")
+        Dim D = MakeDir("d")
+        Dim F = Shown()
+        Drop(F, D, A)
+        F.CheckBoxフォルダも表示.Checked = False
+        Assert.Equal({A}, Rows(F))
+        Assert.Equal("1 件", F.TextBox件数.Text)
+        Assert.Equal("a.txt" & vbCrLf, F.TextBox1.Text)
+        F.CheckBoxフォルダも表示.Checked = True
+        Assert.Equal({D, A}, Rows(F))
+    End Sub
+End Class
