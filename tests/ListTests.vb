@@ -50,6 +50,7 @@ Public Class FolderTests
         Assert.False(F.CheckBoxサブフォルダ展開.Checked)
         Assert.False(F.CheckBoxサブフォルダ展開.Visible)
         Assert.Equal({D}, Rows(F))
+        Assert.Empty(Dialogs)
     End Sub
 
     <Fact>
@@ -64,5 +65,26 @@ Public Class FolderTests
         Assert.Equal("a.txt" & vbCrLf, F.TextBox1.Text)
         F.CheckBoxフォルダも表示.Checked = True
         Assert.Equal({D, A}, Rows(F))
+    End Sub
+End Class
+
+Public Class DeleteRowTests
+    Inherits Ui
+
+    <Fact>
+    Public Sub DeletedRowLeavesListCountAndTextAndStaysOutOnReread()
+        Dim A = MakeFile("a.txt"), B = MakeFile("b.txt"), C = MakeFile("c.txt")
+        Dim F = Shown()
+        Drop(F, A, B)
+        ' What the grid does for the Del key on a selected row.
+        Dim Row = F.DataGridView1.Rows(0)
+        Raise(F.DataGridView1, "OnUserDeletingRow", New DataGridViewRowCancelEventArgs(Row))
+        F.DataTable1BindingSource.RemoveAt(0)
+        Raise(F.DataGridView1, "OnUserDeletedRow", New DataGridViewRowEventArgs(Row))
+        Assert.Equal({B}, Rows(F))
+        Assert.Equal("1 件", F.TextBox件数.Text)
+        Assert.Equal("b.txt" & vbCrLf, F.TextBox1.Text)
+        Drop(F, C)
+        Assert.Equal({B, C}, Rows(F))
     End Sub
 End Class

@@ -32,7 +32,8 @@ Public MustInherit Class Ui
         Dim F As New FileNamesDrop.Form1
         Forms.Add(F)
         F.Show()
-        Application.DoEvents()
+        ' The test host's own arguments reach Form1_Shown as paths; 消去 starts the list empty.
+        F.Button消去.PerformClick()
         Return F
     End Function
 
