@@ -11,7 +11,7 @@ Public MustInherit Class Ui
 
     Protected ReadOnly Temp As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "fnd-" & Guid.NewGuid().ToString("N"))).FullName
     Protected ReadOnly Profile As String = Path.Combine(Path.GetDirectoryName(GetType(FileNamesDrop.ClassCon).Assembly.Location), "FileNamesDrop.xml")
-    ''' <summary>The answer given to the next dialogs, and the titles of those answered.</summary>
+    ''' <summary>The answer given to each dialog that opens; Dialogs keeps their titles.</summary>
     Protected Answer As DialogResult = DialogResult.Cancel
     Protected ReadOnly Dialogs As New List(Of String)
     Private ReadOnly Forms As New List(Of Form)
@@ -66,7 +66,7 @@ Public MustInherit Class Ui
 
     ''' <summary>The PathFile of each row the grid shows, in its order.</summary>
     Protected Shared Function Rows(f As FileNamesDrop.Form1) As String()
-        Return f.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
+        Return f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
