@@ -9,6 +9,16 @@ Public Class Form1
     ''' </summary>
     Private 中止命令 As Boolean = False
     ''' <summary>
+    ''' Counted up by each ReadFiles and by 消去. A scan whose number is no longer current stops, as
+    ''' the table it fills has been cleared since.
+    ''' </summary>
+    Private 読込番号 As Integer
+    ''' <summary>
+    ''' Counted up by each FillTextBox. A build whose number is no longer current stops, as a newer
+    ''' one has written the text.
+    ''' </summary>
+    Private 表示番号 As Integer
+    ''' <summary>
     ''' Paths dropped or given at startup. Removed entries become empty strings rather than being
     ''' taken out; Nothing means no input yet, or cleared by 消去.
     ''' </summary>
@@ -97,12 +107,15 @@ Public Class Form1
         Dim i As Integer
 
         If IsNothing(ClipFiles) Then Exit Sub 'してないと空に対応できない
+        読込番号 += 1
+        Dim 番号 As Integer = 読込番号
 
         Table.Clear()
         TextBox1.Text = "調査中・・・"
         TextBox件数.Text = ""
 
         For i = 0 To UBound(ClipFiles)
+            If 番号 <> 読込番号 Then Exit Sub
             Cf = ClipFiles(i)
             ' Empty entries are paths blanked as drop duplicates or by deletion; skipping them
             ' keeps removed items out when the list is rebuilt.
@@ -159,6 +172,7 @@ Public Class Form1
     '******************************************************************************************************
     Private Sub DirRtn(ByVal dirName As String)
         Dim PrevCursor As Cursor = Cursor.Current
+        Dim 番号 As Integer = 読込番号
         Cursor.Current = Cursors.WaitCursor
         ' A hidden folder is not entered; file名処理 has already skipped its own row.
         If CheckAttributes(dirName, IO.FileAttributes.Hidden) Then
@@ -170,14 +184,23 @@ Public Class Form1
         For Each SubDirName As String In SubDirArray
             If 中止命令 Then Return
             Application.DoEvents()
+            If 番号 <> 読込番号 Then Return
             file名処理(SubDirName)
-            If CheckBoxサブフォルダ展開.Checked Then DirRtn(SubDirName)
+            If CheckBoxサブフォルダ展開.Checked Then
+                ' A subfolder that cannot be read is reported; its siblings and files still follow.
+                Try
+                    DirRtn(SubDirName)
+                Catch ex As UnauthorizedAccessException
+                    MsgBox(ex.Message)
+                End Try
+            End If
         Next
 
         Dim FilesArray() As String = Directory.GetFiles(CheckFileName(dirName))
         For Each FileName As String In FilesArray
             If 中止命令 Then Return
             Application.DoEvents()
+            If 番号 <> 読込番号 Then Return
             file名処理(FileName)
         Next
         Cursor.Current = PrevCursor
@@ -230,6 +253,8 @@ Public Class Form1
         Dim 更新時 As Date
         Dim Sum_Size As Long
         Dim Sz As New Size表記(ComboBoxSize表記.Text)
+        表示番号 += 1
+        Dim 番号 As Integer = 表示番号
 
         パス = CheckBoxパス.Checked
         拡張子 = CheckBox拡張子.Checked
@@ -331,8 +356,9 @@ Public Class Form1
                         Data.Append(vbCrLf)
                     End With
                     Application.DoEvents()
-                    ' Closing mid-build leaves the text box and the clipboard as they were.
-                    If 中止命令 Then Exit Sub
+                    ' Closing mid-build leaves the text box and the clipboard as they were, and
+                    ' a build started meanwhile leaves them to that one.
+                    If 中止命令 OrElse 番号 <> 表示番号 Then Exit Sub
                 Next
             End With
             TextBoxSize合計.Text = Sz.ToStr(Sum_Size)
@@ -535,6 +561,7 @@ Public Class Form1
 #Region "Button"
     Private Sub Button消去_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button消去.Click
         ClipFiles = Nothing
+        読込番号 += 1
         Table.Clear()
         TextBox1.Clear()
     End Sub
@@ -696,9 +723,9 @@ Public Class Form1
         doDrag処理中 = True
         DropEffect = DataGridView1.DoDragDrop(d, DragDropEffects.Copy Or DragDropEffects.Move)
         doDrag処理中 = False
-        ' Rows leave the list only when the last feedback effect was Move; the files themselves
-        ' are handled by the drop target.
-        If (DropEffect And DragDropEffects.None) = 0 AndAlso GiveFeedback_Effect = "Move" Then
+        ' Rows leave the list only when the drag was dropped, not cancelled or refused, and the last
+        ' feedback effect was Move; the files themselves are handled by the drop target.
+        If DropEffect <> DragDropEffects.None AndAlso GiveFeedback_Effect = "Move" Then
             選択行削除()
         End If
     End Sub

@@ -54,6 +54,45 @@ Public Class FolderTests
     End Sub
 
     <Fact>
+    Public Sub UnreadableSubfolderIsReportedAndTheRestStillListed()
+        Dim D = MakeDir("d")
+        Dim S = MakeDir("d/s")
+        Dim B = MakeFile("d/b.txt")
+        Dim F = Shown()
+        F.CheckBoxフォルダ展開.Checked = True
+        F.CheckBoxサブフォルダ展開.Checked = True
+        Process.Start("chmod", "000 " & S).WaitForExit()
+        Drop(F, D)
+        Process.Start("chmod", "700 " & S).WaitForExit()
+        Assert.Equal({D, S, B}, Rows(F))
+        Assert.Single(Dialogs)
+    End Sub
+
+    <Fact>
+    Public Sub TickingSubfoldersDuringTheScanListsEachPathOnce()
+        Dim D = MakeDir("d")
+        Dim S = MakeDir("d/s")
+        Dim C = MakeFile("d/s/c.txt")
+        Dim B = MakeFile("d/b.txt")
+        Dim F = Shown()
+        F.CheckBoxフォルダ展開.Checked = True
+        ' The tick arrives while DirRtn pumps messages after listing the subfolder.
+        AddHandler F.DataSet1.DataTable1.RowChanged,
+            Sub(sender, e)
+                If CStr(e.Row("PathFile")) = S Then F.BeginInvoke(Sub() F.CheckBoxサブフォルダ展開.Checked = True)
+            End Sub
+        Drop(F, D)
+        Assert.Equal({D, S, C, B}, Rows(F))
+        F.Button消去.PerformClick()
+        AddHandler F.DataSet1.DataTable1.RowChanged,
+            Sub(sender, e)
+                If CStr(e.Row("PathFile")) = C Then F.BeginInvoke(Sub() F.Button消去.PerformClick())
+            End Sub
+        Drop(F, D, B)
+        Assert.Empty(Rows(F))
+    End Sub
+
+    <Fact>
     Public Sub UntickingShowFoldersHidesFolderRows()
         Dim A = MakeFile("a.txt")
         Dim D = MakeDir("d")
@@ -86,5 +125,23 @@ Public Class DeleteRowTests
         Assert.Equal("b.txt" & vbCrLf, F.TextBox1.Text)
         Drop(F, C)
         Assert.Equal({B, C}, Rows(F))
+    End Sub
+End Class
+
+Public Class DragOutTests
+    Inherits Ui
+
+    <Fact>
+    Public Sub CancelledDragKeepsTheRowsAfterMoveFeedback()
+        Dim A = MakeFile("a.txt")
+        Dim F = Shown()
+        Drop(F, A)
+        F.DataGridView1.Rows(0).Selected = True
+        Raise(F.DataGridView1, "OnGiveFeedback", New GiveFeedbackEventArgs(DragDropEffects.Move, True))
+        Assert.Equal("Move", F.Text)
+        ' Esc, pressed while the drag runs, cancels it.
+        Process.Start("sh", $"-c ""for i in 1 2 3; do sleep 1; xdotool key --window {F.DataGridView1.Handle} Escape; done""")
+        Raise(F.DataGridView1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, -20, -20, 0))
+        Assert.Equal({A}, Rows(F))
     End Sub
 End Class

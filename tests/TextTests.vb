@@ -63,4 +63,17 @@ Public Class TextTests
         Drop(F, B)
         Assert.Equal({B}, Rows(F))
     End Sub
+
+    <Fact>
+    Public Sub OptionChangedWhileTheTextIsBuiltGivesTheText()
+        Dim A = MakeFile("a.txt")
+        Dim B = MakeFile("b.txt")
+        Dim F = Shown()
+        Drop(F, A, B)
+        ' The change arrives while FillTextBox pumps messages after the first row.
+        F.BeginInvoke(Sub() F.CheckBox拡張子.Checked = False)
+        F.Buttonクリップボード.PerformClick()
+        Assert.Equal("a" & vbCrLf & "b" & vbCrLf, F.TextBox1.Text)
+        Assert.Equal(F.TextBox1.Text, Clipboard.GetText())
+    End Sub
 End Class
