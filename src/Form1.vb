@@ -244,7 +244,7 @@ Public Class Form1
         ' R maps display position to data column: R(p) is the column shown at position p. If
         ' DateTime is dragged to the front, column 2 has DisplayIndex 0, so R(0) = 2 and dates are
         ' written first.
-        Dim R() As Integer = New Integer(2) {}
+        Dim R() As Integer = New Integer(列数 - 1) {}
         Dim i_view, i_cell, i_column, i_r As Integer
         Dim Fpath As String
         Dim Text As String
@@ -279,8 +279,8 @@ Public Class Form1
                     ' Any other text typed into the box is used verbatim as the separator.
                     Separator = ComboBoxSeparator.Text
             End Select
-            For i_view = 0 To 2
-                For i_cell = 0 To 2
+            For i_view = 0 To 列数 - 1
+                For i_cell = 0 To 列数 - 1
                     If DataGridView1.Columns(i_cell).DisplayIndex = i_view Then
                         R(i_view) = i_cell
                     End If
@@ -293,7 +293,7 @@ Public Class Form1
                 For i_r = 0 To .Count - 1
                     Flag = True
                     With .Item(i_r)
-                        For i_column = 0 To 2
+                        For i_column = 0 To 列数 - 1
 
                             Select Case R(i_column)
                                 Case 0
