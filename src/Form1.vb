@@ -482,15 +482,11 @@ Public Class Form1
     End Sub
 
     Private Sub DataGridView1_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles DataGridView1.RowPrePaint
-        Dim row As DataGridViewRow
-        Dim Index As Integer
-        Index = e.RowIndex
-        row = DataGridView1.Rows(Index)
+        Dim row As DataGridViewRow = DataGridView1.Rows(e.RowIndex)
         ' Folder rows format their Size as empty and are tinted light yellow.
         If row.Cells(1).FormattedValue = "" Then
             row.DefaultCellStyle.BackColor = Color.LightYellow
         End If
-        row = Nothing
     End Sub
 
     Private Sub DataGridView1_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.Sorted
@@ -616,7 +612,7 @@ Public Class Form1
                 With FolderBrowserDialog1
                     .Description = "選択" & Item & "先フォルダを指定して下さい。"
                     ' The dialog starts at the desktop every time.
-                    .SelectedPath = My.Computer.FileSystem.SpecialDirectories.Desktop.ToString
+                    .SelectedPath = My.Computer.FileSystem.SpecialDirectories.Desktop
                     If .ShowDialog() <> DialogResult.OK Then Exit Sub
                     MyFolder = .SelectedPath
                     If MyFolder = "" Then
@@ -693,13 +689,11 @@ Public Class Form1
     '***********************************************************************************************
     Private Sub DataGridView1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseMove
         Dim P As Point
-        Dim Rect As Rectangle
         ' e is relative to the grid; adding its Left and Top gives a point tested against the
         ' form's client area, and leaving that area starts the drag out.
         P.X = DataGridView1.Left + e.X
         P.Y = DataGridView1.Top + e.Y
-        Rect = ClientRectangle
-        If Rect.Contains(P) = False Then
+        If ClientRectangle.Contains(P) = False Then
             DoDrop()
         End If
     End Sub
